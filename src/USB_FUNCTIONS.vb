@@ -1,4 +1,4 @@
-Module USB_FUNCTIONS
+Public Module USB_FUNCTIONS
 
     Declare Function WriteToDevice Lib "usblptio.dll" Alias "DllWriteToDevice" ( _
                         ByVal wPort As Integer, _
